@@ -21,6 +21,10 @@ Namespace BlurMain
         ACCENT_INVALID_STATE = 4
     End Enum
 
+    Friend Enum WindowCompositionAttribute
+        WCA_ACCENT_POLICY = 19
+    End Enum
+
     ''' <summary>
     ''' SizeOfData gives the byte size of the buffer Data points to.
     ''' </summary>
