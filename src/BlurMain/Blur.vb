@@ -15,7 +15,7 @@ Namespace BlurMain
 
     Friend Enum AccentState
         ACCENT_DISABLED = 0
-        ACCENT_ENABLE_GRADIENT = 0
+        ACCENT_ENABLE_GRADIENT = 1
         ACCENT_ENABLE_TRANSPARENTGRADIENT = 2
         ACCENT_ENABLE_BLURBEHIND = 3
         ACCENT_INVALID_STATE = 4
